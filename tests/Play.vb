@@ -54,10 +54,10 @@ Friend Module Play
     End Function
 
     ''' <summary>
-    ''' Runs action, pressing the named button on each message box it opens. Returns the boxes'
-    ''' captions, joined by "; ".
+    ''' Runs action, pressing the named button on each message box it opens, after whileOpen runs
+    ''' if given. Returns the boxes' captions, joined by "; ".
     ''' </summary>
-    Function Answer(ByVal action As Action, Optional ByVal button As String = "OK") As String
+    Function Answer(ByVal action As Action, Optional ByVal button As String = "OK", Optional ByVal whileOpen As Action = Nothing) As String
         Dim captions As New List(Of String)
         Dim answered As New List(Of Form)
         Dim watch As New Timer()
@@ -67,6 +67,7 @@ Friend Module Play
                                        If f.Modal And Not answered.Contains(f) Then
                                            answered.Add(f)
                                            captions.Add(f.Text)
+                                           If whileOpen IsNot Nothing Then whileOpen()
                                            For Each b As Button In f.Controls.OfType(Of Button)()
                                                If b.Text.Replace("&", "") = button Then b.PerformClick()
                                            Next
