@@ -877,10 +877,11 @@ Public Class frmgame
         '******************************************************************
         Dim path As String = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().GetModules()(0).FullyQualifiedName)
 
-        ' File.Delete does not throw when the file is missing. WriteLine ends each line with CR
-        ' LF, and readfunction needs the CR to find the end of each value.
+        ' File.Delete does not throw when the file is missing. Each line ends with CR LF on every
+        ' platform, since readfunction needs the CR to find the end of each value.
         File.Delete(path & "\" & "current.ppg")
         Dim sw As StreamWriter = File.CreateText(path & "\" & "current.ppg")
+        sw.NewLine = vbCrLf
 
         'Write current level and levelmode
 
