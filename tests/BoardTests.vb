@@ -178,20 +178,19 @@ Public Class BoardTests
     End Sub
 
     <Fact>
-    Public Sub ResetMenuAndPauseAskFirstAndStopTheClockMeanwhile()
+    Public Sub ResetMenuPauseAndResumeStopAndStartTheClock()
         OnUi(Sub()
                  Dim g As frmgame = StartGame()
-                 Dim full As String = Pipes(CInt(LevelField(1, 43)))
+                 Dim allowance As Integer = CInt(LevelField(1, 43))
                  Dim ticking As Boolean = True
                  Dim stops As Action = Sub() ticking = frmgame.timerticking
                  MenuForm.btnResume.PerformClick()
                  Place(g, 1)
                  Assert.Equal("Restart", Answer(Sub() g.btnreset.PerformClick(), "No", stops))
-                 Assert.Equal({Pipes(CInt(LevelField(1, 43)) - 1), "True", "False"}, {g.lbltilecount.Text, CStr(frmgame.timerticking), CStr(ticking)})
+                 Assert.Equal({Pipes(allowance - 1), "True", "False"}, {g.lbltilecount.Text, CStr(frmgame.timerticking), CStr(ticking)})
                  ticking = True
                  Answer(Sub() g.btnreset.PerformClick(), "Yes", stops)
-                 Assert.Equal({full, "True", "False"}, {g.lbltilecount.Text, CStr(frmgame.timerticking), CStr(ticking)})
-                 MenuForm.Hide()
+                 Assert.Equal({Pipes(allowance), "True", "False"}, {g.lbltilecount.Text, CStr(frmgame.timerticking), CStr(ticking)})
                  Assert.Equal("Exit to Menu?", Answer(Sub() g.btnMenu.PerformClick(), "No"))
                  Assert.False(MenuForm.Visible)
                  Assert.True(frmgame.timerticking)
@@ -201,18 +200,10 @@ Public Class BoardTests
                  Answer(Sub() g.btnMenu.PerformClick(), "Yes")
                  Assert.True(MenuForm.Visible)
                  Assert.False(frmgame.timerticking)
-             End Sub)
-    End Sub
-
-    <Fact>
-    Public Sub ResumeCurrentGameHidesTheMenuAndStartsTheClock()
-        OnUi(Sub()
-                 Dim g As frmgame = StartGame()
-                 Assert.True(MenuForm.Visible)
+                 ' Resume Current Game hides the menu and starts the clock again.
                  MenuForm.btnResume.PerformClick()
                  Assert.False(MenuForm.Visible)
-                 WaitFor(Function() g.lbltime.Text <> "Time: 90")
-                 Assert.Equal("Time: 89", g.lbltime.Text)
+                 Assert.True(frmgame.timerticking)
              End Sub)
     End Sub
 

@@ -14,10 +14,10 @@ Friend Module Play
         SyncLock work
             If uiThread Is Nothing Then
                 uiThread = New Threading.Thread(Sub()
-                                          For Each job As Action In work.GetConsumingEnumerable()
-                                              job()
-                                          Next
-                                      End Sub)
+                                                    For Each job As Action In work.GetConsumingEnumerable()
+                                                        job()
+                                                    Next
+                                                End Sub)
                 uiThread.IsBackground = True
                 uiThread.SetApartmentState(Threading.ApartmentState.STA)
                 uiThread.Start()
