@@ -15,6 +15,7 @@ Public Class frmendmission
 
     Private Sub Button1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button1.Click
         Me.Hide()
+        GameForm.level += 1
         ' A level above the total number of levels means the final mission has just been
         ' completed.
         If GameForm.level > GameForm.totalnumberoflevels Then

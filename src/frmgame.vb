@@ -1932,7 +1932,8 @@ Public Class frmgame
                     maxlevel += 1
                 End If
 
-                level += 1
+                ' The level moves on when the player leaves this form, so until then the board
+                ' behind it and the saved level stay on the mission just played.
 
                 EndMissionForm.Show()
 

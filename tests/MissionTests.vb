@@ -26,6 +26,11 @@ Public Class MissionTests
                      Assert.Equal("", Answer(Sub() g.btngo.PerformClick()))
                      Assert.True(EndMissionForm.Visible)
                      Assert.Equal("Mission " & level & ":", EndMissionForm.lblmissionno.Text)
+                     If level = 5 Then
+                         ' Until the form is left, a reset behind it replays the mission played.
+                         Answer(Sub() g.btnreset.PerformClick(), "Yes")
+                         Assert.Equal("Level: 5", g.lbllevel.Text)
+                     End If
                      Dim shown As String = Answer(Sub() EndMissionForm.Button1.PerformClick())
                      Assert.Equal(If(level = 5, "Mission Mode", ""), shown)
                  Next
