@@ -116,7 +116,8 @@ Public Class frmgame
         'Returns     -  None
         '******************************************************************
 
-        Dim randomtile As New Random()
+        ' One generator serves every call: new ones made within a clock tick repeat their draws.
+        Static randomtile As New Random()
         ' Next(1, 12) returns 1 to 11. The odds are horizontal 3 in 11, vertical 2, crossover 1,
         ' tee 3 and elbow 2.
         Dim currentrandom As Int32 = randomtile.Next(1, 12)
@@ -488,7 +489,8 @@ Public Class frmgame
             counter = 1
             While counter <= settings(3)
 
-                Dim blockers As New Random()
+                ' One generator serves every blocker, as in generaterandomtile.
+                Static blockers As New Random()
                 Dim rowrandom As Byte = blockers.Next(1, 6)
                 Dim tilerandom As Byte = blockers.Next(2, 8)
                 ' Row 1 to 5 and column 2 to 7 give tile numbers from 10 (1*8+2) to 47 (5*8+7), so
