@@ -931,7 +931,7 @@ Public Class frmgame
             generaterandomtile(5, PBN4)
         Else
             'completely random last tiles
-            If currentpredeterminedtile <= 60 Then
+            If currentpredeterminedtile <= 59 Then
                 generatepredettile(5, PBN4)
                 currentpredeterminedtile += 1
             Else
