@@ -864,7 +864,6 @@ Public Class frmgame
         startsearch = InStr(entirefile, searchstring) + searchstring.Length
         endsearch = InStr(startsearch, entirefile, vbCr)
         field = Mid(entirefile, startsearch, endsearch - startsearch)
-        field = field
 
         Return field
 
@@ -1522,7 +1521,6 @@ Public Class frmgame
         Tile16.Image = ImageList1.Images(16)
         Tile17.Image = ImageList1.Images(16)
         Tile18.Image = ImageList1.Images(16)
-        Tile19.Image = ImageList1.Images(16)
         Tile19.Image = ImageList1.Images(16)
         Tile20.Image = ImageList1.Images(16)
         Tile21.Image = ImageList1.Images(16)
