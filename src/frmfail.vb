@@ -32,16 +32,16 @@ Public Class frmfail
 
         ' Declare local objects and variables
         Dim titlefont As New Font("Tahoma", 11, FontStyle.Bold)
-        Dim blackBrush As System.Drawing.SolidBrush
-        blackBrush = New System.Drawing.SolidBrush(System.Drawing.Color.Red)
+        Dim redBrush As System.Drawing.SolidBrush
+        redBrush = New System.Drawing.SolidBrush(System.Drawing.Color.Red)
 
         ' Place the Main Title text on the form 
-        e.Graphics.DrawString("You Have Failed", titlefont, blackBrush, 59, 90)
+        e.Graphics.DrawString("You Have Failed", titlefont, redBrush, 59, 90)
 
         ' Destroy objects
         titlefont.Dispose()
         ' Both are created on every repaint, so both are disposed each time.
-        blackBrush.Dispose()
+        redBrush.Dispose()
 
     End Sub
 End Class
