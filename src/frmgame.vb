@@ -718,10 +718,10 @@ Public Class frmgame
 
         Dim rownumber As Byte
         Dim currentfield As Byte
-        Dim filecontents As String
-        Dim filename As String
-        Dim currentexit As Short
-        Dim currententry As Short
+        Dim currentline As String
+        Dim entirefile As String
+        Dim fieldend As Short
+        Dim fieldstart As Short
         Dim striptill As Short
         Dim filepos As Short
         Dim lineend As Short
@@ -731,28 +731,28 @@ Public Class frmgame
         Dim sr As StreamReader = File.OpenText(path & "\" & "Levels.csv")
 
         'Read the entire file into memory
-        filename = sr.ReadToEnd()
+        entirefile = sr.ReadToEnd()
 
         'Get first field -Number of levels
-        lineend = InStr(filename, ",")
-        filecontents = Mid(filename, 1, lineend - 1)
+        lineend = InStr(entirefile, ",")
+        currentline = Mid(entirefile, 1, lineend - 1)
         ' Assigning to a Byte throws if the first field is not a number from 0 to 255.
-        totalnumberoflevels = filecontents
+        totalnumberoflevels = currentline
 
         'Step 1 or a level stored in memory
         'keeps track of current position, initly set to numbers of levels
         'plus skipping 2 new lines and comma
-        striptill = InStr(filename, vbCr) + 1
+        striptill = InStr(entirefile, vbCr) + 1
         'labels entire level line until \r, plus setting end position as filepos
         'prevents the enddata being where we start reading from
-        striptill = InStr(striptill, filename, vbCr) + 1
+        striptill = InStr(striptill, entirefile, vbCr) + 1
 
         filepos = striptill + 1
 
         'reads entire line beginning with level number
         rownumber = 1
         'gets the position of the end of the file
-        enddata = InStr(filename, "EOF")
+        enddata = InStr(entirefile, "EOF")
 
         ' Reading stops at the "EOF" marker. If the file has no marker, enddata is 0 and no level
         ' is read. leveldata has rows for five levels only, so the file must hold no more than
@@ -761,17 +761,17 @@ Public Class frmgame
 
             'Get the line of level data for a given level
             currentfield = 1
-            lineend = InStr(striptill, filename, vbCr)
-            filecontents = Mid(filename, striptill, lineend - striptill)
+            lineend = InStr(striptill, entirefile, vbCr)
+            currentline = Mid(entirefile, striptill, lineend - striptill)
             ' filepos moves past the line and its CR; it is only compared with the EOF position.
-            filepos = filepos + filecontents.Length + 1
+            filepos = filepos + currentline.Length + 1
 
-            currententry = 1
-            currentexit = InStr(filecontents, ",")
+            fieldstart = 1
+            fieldend = InStr(currentline, ",")
             ' Field 1 is the text before the first comma of the line.
-            leveldata(rownumber, currentfield) = Mid(filecontents, currententry, currentexit - currententry)
+            leveldata(rownumber, currentfield) = Mid(currentline, fieldstart, fieldend - fieldstart)
 
-            currententry = currentexit + 1
+            fieldstart = fieldend + 1
             currentfield = 2
 
             'Fills in level data and then prediefined tile data
@@ -780,14 +780,14 @@ Public Class frmgame
             Do
                 ' InStr returns 0 when no comma follows, which gives Mid a negative length. Every
                 ' field up to the 103rd must therefore be followed by a comma.
-                currentexit = InStr(currententry, filecontents, ",") + 1
+                fieldend = InStr(fieldstart, currentline, ",") + 1
                 If currentfield <= 44 Then
-                    leveldata(rownumber, currentfield) = Mid(filecontents, currententry, currentexit - currententry)
+                    leveldata(rownumber, currentfield) = Mid(currentline, fieldstart, fieldend - fieldstart)
                 Else
                     ' Fields 45 to 103 become tiledata 1 to 59.
-                    tiledata(rownumber, currentfield - 44) = Mid(filecontents, currententry, currentexit - currententry)
+                    tiledata(rownumber, currentfield - 44) = Mid(currentline, fieldstart, fieldend - fieldstart)
                 End If
-                currententry = currentexit
+                fieldstart = fieldend
                 currentfield += 1
             Loop While currentfield <= 103
 
