@@ -837,11 +837,9 @@ Public Class frmgame
         settings(2) = readfunction(filecontents, "Time=")
         settings(3) = readfunction(filecontents, "Blockers=")
 
-        modes = readfunction(filecontents, "Entry_Pipes=")
-        numberofentrypipes = modes
+        numberofentrypipes = readfunction(filecontents, "Entry_Pipes=")
 
-        modes = readfunction(filecontents, "Exit_Pipes=")
-        numberofexitpipes = modes
+        numberofexitpipes = readfunction(filecontents, "Exit_Pipes=")
 
     End Sub
 
@@ -1917,14 +1915,14 @@ Public Class frmgame
                 ' Pipes used is the allowance less the pipes still left.
                 EndMissionForm.lbltilestakeninput.Text = leveldata(level, 43) - placedtiles
 
-                EndMissionForm.lbltimebonus.Text = CType(timebonus, System.String)
-                EndMissionForm.lblopenpipebonus.Text = CType(openpipebonus, System.String)
-                EndMissionForm.lbltilebonus.Text = CType(tilebonus, System.String)
-                EndMissionForm.lblsubtotal.Text = CType(timebonus + openpipebonus + tilebonus, System.String)
+                EndMissionForm.lbltimebonus.Text = timebonus
+                EndMissionForm.lblopenpipebonus.Text = openpipebonus
+                EndMissionForm.lbltilebonus.Text = tilebonus
+                EndMissionForm.lblsubtotal.Text = timebonus + openpipebonus + tilebonus
                 EndMissionForm.lblmultiplier.Text = "x" & leveldata(level, 44)
                 ' The bonuses and their product are Short, so level values must keep the grand
                 ' total at or below 32767.
-                EndMissionForm.lblgrandtotal.Text = CType((timebonus + openpipebonus + tilebonus) * leveldata(level, 44), System.String)
+                EndMissionForm.lblgrandtotal.Text = (timebonus + openpipebonus + tilebonus) * leveldata(level, 44)
 
                 ' A new level unlocks only when the highest unlocked level is completed and more
                 ' levels exist.
