@@ -1775,27 +1775,27 @@ Public Class frmgame
             ' closed, or a side facing the board edge. A top side under an entry and a bottom side
             ' over an exit do not count. Unconnected pipes and blockers have no side at 2 and add
             ' nothing. At most 4 per tile gives 224, so a Byte holds the total.
-            Dim score As Byte = 0
+            Dim numberopen As Byte = 0
 
             For jj = 1 To 56
                 If tilenodes(jj, 5) <> 0 Then
                     If lefttest(jj) Then
                         If tilenodes(jj, 1) = 2 Then
                             If tilenodes(jj - 1, 3) = 0 Then
-                                score = score + 1
+                                numberopen = numberopen + 1
                             End If
 
                         End If
                     Else
                         If tilenodes(jj, 1) = 2 Then
-                            score = score + 1
+                            numberopen = numberopen + 1
                         End If
                     End If
 
                     If uptest(jj) Then
                         If tilenodes(jj, 2) = 2 Then
                             If tilenodes(jj - 8, 4) = 0 Then
-                                score = score + 1
+                                numberopen = numberopen + 1
                             End If
                         End If
                     Else
@@ -1811,19 +1811,19 @@ Public Class frmgame
                             Next
                         End If
                         If entrynum = False Then
-                            score = score + 1
+                            numberopen = numberopen + 1
                         End If
                     End If
 
                     If righttest(jj) Then
                         If tilenodes(jj, 3) = 2 Then
                             If tilenodes(jj + 1, 1) = 0 Then
-                                score = score + 1
+                                numberopen = numberopen + 1
                             End If
                         End If
                     Else
                         If tilenodes(jj, 3) = 2 Then
-                            score = score + 1
+                            numberopen = numberopen + 1
                         End If
 
                     End If
@@ -1831,7 +1831,7 @@ Public Class frmgame
                     If downtest(jj) Then
                         If tilenodes(jj, 4) = 2 Then
                             If tilenodes(jj + 8, 2) = 0 Then
-                                score = score + 1
+                                numberopen = numberopen + 1
                             End If
                         End If
                     Else
@@ -1847,7 +1847,7 @@ Public Class frmgame
                             Next
                         End If
                         If exitnum = False Then
-                            score = score + 1
+                            numberopen = numberopen + 1
 
                         End If
                     End If
@@ -1855,7 +1855,7 @@ Public Class frmgame
                 End If
             Next
             'Display sucess screen and file information
-            CheckScore(score, completetime)
+            CheckScore(numberopen, completetime)
 
         Else
 
