@@ -1651,9 +1651,9 @@ Public Class frmgame
     End Sub
 
     Private Sub btnGo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btngo.Click
-        Dim ii, jj, forwardflow, backflow1, backflow2, backflow3 As Byte
+        Dim ii, jj, pass, tile, node, exitnumber As Byte
         Dim complete As Boolean = False
-        Dim backflowcomplete As Boolean
+        Dim allexitsreached As Boolean
         Dim numberentries, numberexits As Byte
         Dim completetime As Byte
         Dim nextpipe As Boolean = False
@@ -1671,12 +1671,12 @@ Public Class frmgame
         timerticking = False
 
         'this is used to reset the array of connected nodes (2) to not connected (1)
-        For backflow1 = 1 To 56
-            For backflow2 = 1 To 5
+        For tile = 1 To 56
+            For node = 1 To 5
                 ' Every 2 goes back to 1, including a tile state of 2. This means each Go traces
                 ' from scratch, so pieces cleared by a bomb since the last trace no longer count.
-                If tilenodes(backflow1, backflow2) = 2 Then
-                    tilenodes(backflow1, backflow2) = 1
+                If tilenodes(tile, node) = 2 Then
+                    tilenodes(tile, node) = 1
                 End If
             Next
         Next
@@ -1684,14 +1684,14 @@ Public Class frmgame
         ' Each pass scans every tile once and connects any open tile that touches flow. Flow
         ' running against the scan order moves on only one tile per pass, so 55 passes are enough
         ' for a chain through all 56 tiles.
-        For forwardflow = 1 To 55
+        For pass = 1 To 55
 
-            For backflow1 = 1 To 56
+            For tile = 1 To 56
 
                 nextpipe = False
 
                 'tile is open (=1) and not cross (<>3)
-                If tilenodes(backflow1, 5) = 1 Then
+                If tilenodes(tile, 5) = 1 Then
 
                     'each branch checks if a tile is an entry column and is connected to
                     'a tile
@@ -1700,37 +1700,37 @@ Public Class frmgame
                     For ii = 1 To numberentries
                         ' An entry column number is also the number of the top-row tile under it.
                         ' Tile c connects when its side 2, the side facing up, is open.
-                        If backflow1 = entrycolumns(ii) And tilenodes(backflow1, 2) = 1 Then
+                        If tile = entrycolumns(ii) And tilenodes(tile, 2) = 1 Then
                             nextpipe = True
                         End If
                     Next
 
                     'vertical pipe and is a connector to another tile
-                    If uptest(backflow1) = True Then
+                    If uptest(tile) = True Then
                         ' A tile joins when a neighbour's facing side already carries flow and its
                         ' own matching side is open.
-                        If tilenodes(backflow1 - 8, 4) = 2 And tilenodes(backflow1, 2) = 1 Then
+                        If tilenodes(tile - 8, 4) = 2 And tilenodes(tile, 2) = 1 Then
                             nextpipe = True
                         End If
                     End If
 
                     'left end check's first row for horizontal connections
-                    If lefttest(backflow1) = True Then
-                        If tilenodes(backflow1 - 1, 3) = 2 And tilenodes(backflow1, 1) = 1 Then
+                    If lefttest(tile) = True Then
+                        If tilenodes(tile - 1, 3) = 2 And tilenodes(tile, 1) = 1 Then
                             nextpipe = True
                         End If
                     End If
 
                     'right end checks if right end is connected to another horizontal pipe
-                    If righttest(backflow1) = True Then
-                        If tilenodes(backflow1 + 1, 1) = 2 And tilenodes(backflow1, 3) = 1 Then
+                    If righttest(tile) = True Then
+                        If tilenodes(tile + 1, 1) = 2 And tilenodes(tile, 3) = 1 Then
                             nextpipe = True
                         End If
                     End If
 
                     'bottom end connection
-                    If downtest(backflow1) = True Then
-                        If tilenodes(backflow1 + 8, 2) = 2 And tilenodes(backflow1, 4) = 1 Then
+                    If downtest(tile) = True Then
+                        If tilenodes(tile + 8, 2) = 2 And tilenodes(tile, 4) = 1 Then
                             nextpipe = True
 
                         End If
@@ -1742,26 +1742,26 @@ Public Class frmgame
 
                     ' Every open side of the newly connected tile is set to carry flow, so tees
                     ' and crossovers feed all their branches.
-                    assignvaluestotilenodes(backflow1, 2)
-                    tilenodes(backflow1, 5) = 2
+                    assignvaluestotilenodes(tile, 2)
+                    tilenodes(tile, 5) = 2
                 End If
 
 
                 'check if complete
-                backflowcomplete = True
+                allexitsreached = True
                 ' The network is complete only when every exit's bottom-row tile (48 + column) has
                 ' flow on side 4. With no exits the check stays True.
-                For backflow3 = 1 To numberexits
-                    If tilenodes(48 + exitcolumns(backflow3), 4) = 2 And backflowcomplete = True Then
-                        backflowcomplete = True
+                For exitnumber = 1 To numberexits
+                    If tilenodes(48 + exitcolumns(exitnumber), 4) = 2 And allexitsreached = True Then
+                        allexitsreached = True
                     Else
-                        backflowcomplete = False
+                        allexitsreached = False
 
                     End If
 
                 Next
 
-                If backflowcomplete = True Then
+                If allexitsreached = True Then
                     complete = True
                 End If
 
@@ -1801,16 +1801,16 @@ Public Class frmgame
                     Else
                         ' A top-row side with flow counts as open unless it sits under one of the
                         ' entry columns.
-                        Dim entrynum As Boolean = True
+                        Dim underentry As Boolean = True
                         If tilenodes(jj, 2) = 2 Then
-                            entrynum = False
+                            underentry = False
                             For ii = 1 To numberentries
                                 If entrycolumns(ii) = jj Then
-                                    entrynum = True
+                                    underentry = True
                                 End If
                             Next
                         End If
-                        If entrynum = False Then
+                        If underentry = False Then
                             numberopen = numberopen + 1
                         End If
                     End If
@@ -1835,18 +1835,18 @@ Public Class frmgame
                             End If
                         End If
                     Else
-                        Dim exitnum As Boolean = True
+                        Dim overexit As Boolean = True
                         If tilenodes(jj, 4) = 2 Then
-                            exitnum = False
+                            overexit = False
                             For ii = 1 To numberexits
                                 ' jj - 48 is the column of a bottom-row tile; for example, tile 51
                                 ' is column 3.
                                 If exitcolumns(ii) = jj - 48 Then
-                                    exitnum = True
+                                    overexit = True
                                 End If
                             Next
                         End If
-                        If exitnum = False Then
+                        If overexit = False Then
                             numberopen = numberopen + 1
 
                         End If
